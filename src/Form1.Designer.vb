@@ -53,6 +53,13 @@ Partial Class Form1
         Me.Label4 = New System.Windows.Forms.Label
         Me.cboTraditionalCacheSymbol = New System.Windows.Forms.ComboBox
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.Label13 = New System.Windows.Forms.Label
         Me.Label5 = New System.Windows.Forms.Label
         Me.chkTypeInComment = New System.Windows.Forms.CheckBox
         Me.Label7 = New System.Windows.Forms.Label
@@ -83,7 +90,7 @@ Partial Class Form1
         Me.txtFileOut.BackColor = System.Drawing.Color.Silver
         Me.txtFileOut.Location = New System.Drawing.Point(128, 38)
         Me.txtFileOut.Name = "txtFileOut"
-        Me.txtFileOut.Size = New System.Drawing.Size(610, 20)
+        Me.txtFileOut.Size = New System.Drawing.Size(512, 20)
         Me.txtFileOut.TabIndex = 5
         '
         'cboLetterboxHybridSymbol
@@ -96,7 +103,7 @@ Partial Class Form1
         'cmdConvert
         '
         Me.cmdConvert.BackColor = System.Drawing.Color.Azure
-        Me.cmdConvert.Location = New System.Drawing.Point(648, 8)
+        Me.cmdConvert.Location = New System.Drawing.Point(536, 630)
         Me.cmdConvert.Name = "cmdConvert"
         Me.cmdConvert.Size = New System.Drawing.Size(104, 22)
         Me.cmdConvert.TabIndex = 4
@@ -127,7 +134,7 @@ Partial Class Form1
         'cmdClose
         '
         Me.cmdClose.BackColor = System.Drawing.Color.Azure
-        Me.cmdClose.Location = New System.Drawing.Point(648, 424)
+        Me.cmdClose.Location = New System.Drawing.Point(648, 630)
         Me.cmdClose.Name = "cmdClose"
         Me.cmdClose.Size = New System.Drawing.Size(104, 24)
         Me.cmdClose.TabIndex = 10
@@ -169,7 +176,7 @@ Partial Class Form1
         Me.txtFileIn.BackColor = System.Drawing.Color.Silver
         Me.txtFileIn.Location = New System.Drawing.Point(128, 9)
         Me.txtFileIn.Name = "txtFileIn"
-        Me.txtFileIn.Size = New System.Drawing.Size(610, 20)
+        Me.txtFileIn.Size = New System.Drawing.Size(512, 20)
         Me.txtFileIn.TabIndex = 1
         '
         'cboWebcamCacheSymbol
@@ -182,7 +189,7 @@ Partial Class Form1
         'cmdChooseFileOut
         '
         Me.cmdChooseFileOut.BackColor = System.Drawing.Color.Azure
-        Me.cmdChooseFileOut.Location = New System.Drawing.Point(648, 39)
+        Me.cmdChooseFileOut.Location = New System.Drawing.Point(648, 37)
         Me.cmdChooseFileOut.Name = "cmdChooseFileOut"
         Me.cmdChooseFileOut.Size = New System.Drawing.Size(105, 22)
         Me.cmdChooseFileOut.TabIndex = 6
@@ -197,7 +204,7 @@ Partial Class Form1
         '
         'GroupBox2
         '
-        Me.GroupBox2.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.GroupBox2.BackColor = System.Drawing.SystemColors.ActiveCaption
         Me.GroupBox2.Controls.Add(Me.chkUseGeocachingSpecific)
         Me.GroupBox2.Controls.Add(Me.txtEarthcacheSymbol)
         Me.GroupBox2.Controls.Add(Me.txtWebcamCacheSymbol)
@@ -217,6 +224,8 @@ Partial Class Form1
         Me.GroupBox2.Controls.Add(Me.cboCitoEventSymbol)
         Me.GroupBox2.Controls.Add(Me.cboOtherCacheSymbol)
         Me.GroupBox2.Controls.Add(Me.cboWebcamCacheSymbol)
+        Me.GroupBox2.Controls.Add(Me.cboTraditionalCacheSymbol)
+        Me.GroupBox2.Controls.Add(Me.cboVirtualCacheSymbol)
         Me.GroupBox2.ForeColor = System.Drawing.Color.Black
         Me.GroupBox2.Location = New System.Drawing.Point(8, 60)
         Me.GroupBox2.Name = "GroupBox2"
@@ -347,19 +356,19 @@ Partial Class Form1
         Me.GroupBox1.Controls.Add(Me.Label3)
         Me.GroupBox1.Controls.Add(Me.txtSampleWaypointText)
         Me.GroupBox1.Controls.Add(Me.Label4)
-        Me.GroupBox1.Controls.Add(Me.cboTraditionalCacheSymbol)
-        Me.GroupBox1.Location = New System.Drawing.Point(8, 60)
+        Me.GroupBox1.Controls.Add(Me.txtSampleWaypointComment)
+        Me.GroupBox1.Location = New System.Drawing.Point(464, 534)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(447, 562)
+        Me.GroupBox1.Size = New System.Drawing.Size(288, 88)
         Me.GroupBox1.TabIndex = 37
         Me.GroupBox1.TabStop = False
         '
         'Label3
         '
         Me.Label3.ForeColor = System.Drawing.Color.Blue
-        Me.Label3.Location = New System.Drawing.Point(40, 449)
+        Me.Label3.Location = New System.Drawing.Point(8, 12)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(224, 16)
+        Me.Label3.Size = New System.Drawing.Size(272, 16)
         Me.Label3.TabIndex = 38
         Me.Label3.Text = "Sample waypoint text"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -367,29 +376,37 @@ Partial Class Form1
         'txtSampleWaypointText
         '
         Me.txtSampleWaypointText.BackColor = System.Drawing.Color.Silver
-        Me.txtSampleWaypointText.Location = New System.Drawing.Point(272, 449)
+        Me.txtSampleWaypointText.Location = New System.Drawing.Point(8, 28)
         Me.txtSampleWaypointText.Name = "txtSampleWaypointText"
-        Me.txtSampleWaypointText.Size = New System.Drawing.Size(168, 18)
+        Me.txtSampleWaypointText.Size = New System.Drawing.Size(272, 18)
         Me.txtSampleWaypointText.TabIndex = 39
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(40, 70)
+        Me.Label4.ForeColor = System.Drawing.Color.Blue
+        Me.Label4.Location = New System.Drawing.Point(8, 48)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(224, 16)
+        Me.Label4.Size = New System.Drawing.Size(272, 16)
         Me.Label4.TabIndex = 22
-        Me.Label4.Text = "Traditional cache symbol"
+        Me.Label4.Text = "Sample waypoint comment"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'cboTraditionalCacheSymbol
         '
-        Me.cboTraditionalCacheSymbol.Location = New System.Drawing.Point(272, 70)
+        Me.cboTraditionalCacheSymbol.Location = New System.Drawing.Point(272, 155)
         Me.cboTraditionalCacheSymbol.Name = "cboTraditionalCacheSymbol"
         Me.cboTraditionalCacheSymbol.Size = New System.Drawing.Size(168, 21)
         Me.cboTraditionalCacheSymbol.TabIndex = 21
         '
         'GroupBox3
         '
+        Me.GroupBox3.Controls.Add(Me.Label6)
+        Me.GroupBox3.Controls.Add(Me.Label8)
+        Me.GroupBox3.Controls.Add(Me.Label9)
+        Me.GroupBox3.Controls.Add(Me.Label10)
+        Me.GroupBox3.Controls.Add(Me.Label11)
+        Me.GroupBox3.Controls.Add(Me.Label12)
+        Me.GroupBox3.Controls.Add(Me.Label13)
         Me.GroupBox3.Controls.Add(Me.Label5)
         Me.GroupBox3.Controls.Add(Me.chkTypeInComment)
         Me.GroupBox3.Controls.Add(Me.Label7)
@@ -399,7 +416,6 @@ Partial Class Form1
         Me.GroupBox3.Controls.Add(Me.chkTypeInText)
         Me.GroupBox3.Controls.Add(Me.chkDifficultyTerrainInText)
         Me.GroupBox3.Controls.Add(Me.chkOwnerInText)
-        Me.GroupBox3.Controls.Add(Me.cboVirtualCacheSymbol)
         Me.GroupBox3.Controls.Add(Me.chkDifficultyTerrainInComment)
         Me.GroupBox3.Controls.Add(Me.chkSizeInComment)
         Me.GroupBox3.Controls.Add(Me.chkNameInText)
@@ -409,12 +425,74 @@ Partial Class Form1
         Me.GroupBox3.Controls.Add(Me.chkCachePageTextVirtualsInComment)
         Me.GroupBox3.Controls.Add(Me.chkCachePageTextInComment)
         Me.GroupBox3.Controls.Add(Me.chkNameInComment)
-        Me.GroupBox3.Controls.Add(Me.txtSampleWaypointComment)
         Me.GroupBox3.Location = New System.Drawing.Point(464, 60)
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Size = New System.Drawing.Size(288, 562)
+        Me.GroupBox3.Size = New System.Drawing.Size(288, 470)
         Me.GroupBox3.TabIndex = 38
         Me.GroupBox3.TabStop = False
+        '
+        'Label6
+        '
+        Me.Label6.Location = New System.Drawing.Point(8, 177)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(152, 16)
+        Me.Label6.TabIndex = 27
+        Me.Label6.Text = "Cache name"
+        Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(8, 209)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(152, 16)
+        Me.Label8.TabIndex = 28
+        Me.Label8.Text = "Owner"
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label9
+        '
+        Me.Label9.Location = New System.Drawing.Point(8, 244)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(152, 16)
+        Me.Label9.TabIndex = 29
+        Me.Label9.Text = "Difficulty/terrain"
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label10
+        '
+        Me.Label10.Location = New System.Drawing.Point(8, 276)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(152, 16)
+        Me.Label10.TabIndex = 30
+        Me.Label10.Text = "Cache type"
+        Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label11
+        '
+        Me.Label11.Location = New System.Drawing.Point(8, 308)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(152, 16)
+        Me.Label11.TabIndex = 31
+        Me.Label11.Text = "Cache size"
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label12
+        '
+        Me.Label12.Location = New System.Drawing.Point(8, 356)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(152, 16)
+        Me.Label12.TabIndex = 32
+        Me.Label12.Text = "Waypoint code"
+        Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label13
+        '
+        Me.Label13.Location = New System.Drawing.Point(8, 388)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(152, 16)
+        Me.Label13.TabIndex = 33
+        Me.Label13.Text = "Hints"
+        Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label5
         '
@@ -428,7 +506,7 @@ Partial Class Form1
         '
         'chkTypeInComment
         '
-        Me.chkTypeInComment.Location = New System.Drawing.Point(144, 144)
+        Me.chkTypeInComment.Location = New System.Drawing.Point(248, 272)
         Me.chkTypeInComment.Name = "chkTypeInComment"
         Me.chkTypeInComment.Size = New System.Drawing.Size(24, 24)
         Me.chkTypeInComment.TabIndex = 23
@@ -487,21 +565,21 @@ Partial Class Form1
         '
         'cboVirtualCacheSymbol
         '
-        Me.cboVirtualCacheSymbol.Location = New System.Drawing.Point(8, 48)
+        Me.cboVirtualCacheSymbol.Location = New System.Drawing.Point(272, 335)
         Me.cboVirtualCacheSymbol.Name = "cboVirtualCacheSymbol"
         Me.cboVirtualCacheSymbol.Size = New System.Drawing.Size(168, 21)
         Me.cboVirtualCacheSymbol.TabIndex = 6
         '
         'chkDifficultyTerrainInComment
         '
-        Me.chkDifficultyTerrainInComment.Location = New System.Drawing.Point(144, 240)
+        Me.chkDifficultyTerrainInComment.Location = New System.Drawing.Point(248, 240)
         Me.chkDifficultyTerrainInComment.Name = "chkDifficultyTerrainInComment"
         Me.chkDifficultyTerrainInComment.Size = New System.Drawing.Size(24, 24)
         Me.chkDifficultyTerrainInComment.TabIndex = 13
         '
         'chkSizeInComment
         '
-        Me.chkSizeInComment.Location = New System.Drawing.Point(144, 304)
+        Me.chkSizeInComment.Location = New System.Drawing.Point(248, 304)
         Me.chkSizeInComment.Name = "chkSizeInComment"
         Me.chkSizeInComment.Size = New System.Drawing.Size(24, 24)
         Me.chkSizeInComment.TabIndex = 17
@@ -517,7 +595,7 @@ Partial Class Form1
         '
         Me.chkWaypointCodeInComment.Checked = True
         Me.chkWaypointCodeInComment.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.chkWaypointCodeInComment.Location = New System.Drawing.Point(144, 352)
+        Me.chkWaypointCodeInComment.Location = New System.Drawing.Point(248, 352)
         Me.chkWaypointCodeInComment.Name = "chkWaypointCodeInComment"
         Me.chkWaypointCodeInComment.Size = New System.Drawing.Size(24, 24)
         Me.chkWaypointCodeInComment.TabIndex = 19
@@ -526,21 +604,21 @@ Partial Class Form1
         '
         Me.chkHintsInComment.Checked = True
         Me.chkHintsInComment.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.chkHintsInComment.Location = New System.Drawing.Point(144, 384)
+        Me.chkHintsInComment.Location = New System.Drawing.Point(248, 384)
         Me.chkHintsInComment.Name = "chkHintsInComment"
         Me.chkHintsInComment.Size = New System.Drawing.Size(24, 24)
         Me.chkHintsInComment.TabIndex = 21
         '
         'chkOwnerInComment
         '
-        Me.chkOwnerInComment.Location = New System.Drawing.Point(144, 205)
+        Me.chkOwnerInComment.Location = New System.Drawing.Point(248, 205)
         Me.chkOwnerInComment.Name = "chkOwnerInComment"
         Me.chkOwnerInComment.Size = New System.Drawing.Size(24, 24)
         Me.chkOwnerInComment.TabIndex = 11
         '
         'chkCachePageTextVirtualsInComment
         '
-        Me.chkCachePageTextVirtualsInComment.Location = New System.Drawing.Point(8, 432)
+        Me.chkCachePageTextVirtualsInComment.Location = New System.Drawing.Point(8, 440)
         Me.chkCachePageTextVirtualsInComment.Name = "chkCachePageTextVirtualsInComment"
         Me.chkCachePageTextVirtualsInComment.Size = New System.Drawing.Size(264, 24)
         Me.chkCachePageTextVirtualsInComment.TabIndex = 24
@@ -548,7 +626,7 @@ Partial Class Form1
         '
         'chkCachePageTextInComment
         '
-        Me.chkCachePageTextInComment.Location = New System.Drawing.Point(8, 400)
+        Me.chkCachePageTextInComment.Location = New System.Drawing.Point(8, 412)
         Me.chkCachePageTextInComment.Name = "chkCachePageTextInComment"
         Me.chkCachePageTextInComment.Size = New System.Drawing.Size(128, 24)
         Me.chkCachePageTextInComment.TabIndex = 22
@@ -556,7 +634,7 @@ Partial Class Form1
         '
         'chkNameInComment
         '
-        Me.chkNameInComment.Location = New System.Drawing.Point(144, 173)
+        Me.chkNameInComment.Location = New System.Drawing.Point(248, 173)
         Me.chkNameInComment.Name = "chkNameInComment"
         Me.chkNameInComment.Size = New System.Drawing.Size(24, 24)
         Me.chkNameInComment.TabIndex = 9
@@ -564,16 +642,16 @@ Partial Class Form1
         'txtSampleWaypointComment
         '
         Me.txtSampleWaypointComment.BackColor = System.Drawing.Color.Silver
-        Me.txtSampleWaypointComment.Location = New System.Drawing.Point(8, 32)
+        Me.txtSampleWaypointComment.Location = New System.Drawing.Point(8, 64)
         Me.txtSampleWaypointComment.Name = "txtSampleWaypointComment"
-        Me.txtSampleWaypointComment.Size = New System.Drawing.Size(264, 19)
+        Me.txtSampleWaypointComment.Size = New System.Drawing.Size(272, 19)
         Me.txtSampleWaypointComment.TabIndex = 19
         '
         'Form1
         '
         Me.AcceptButton = Me.cmdConvert
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(760, 455)
+        Me.ClientSize = New System.Drawing.Size(760, 662)
         Me.Controls.Add(Me.GroupBox3)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.GroupBox2)
@@ -585,7 +663,7 @@ Partial Class Form1
         Me.Controls.Add(Me.cmdClose)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
-        Me.MaximumSize = New System.Drawing.Size(776, 494)
+        Me.MaximumSize = New System.Drawing.Size(776, 701)
         Me.Name = "Form1"
         Me.Text = "Geocaching.com .GPX To Lowrance .USR/.TXT file converter"
         Me.GroupBox2.ResumeLayout(False)
@@ -638,6 +716,13 @@ Partial Class Form1
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents chkTypeInComment As System.Windows.Forms.CheckBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents chkHintsInText As System.Windows.Forms.CheckBox
     Friend WithEvents chkWaypointCodeInText As System.Windows.Forms.CheckBox
     Friend WithEvents chkSizeInText As System.Windows.Forms.CheckBox

@@ -103,6 +103,9 @@ Public Class Form1
         ' CheckedChanged fires. This call is what fills the comment sample.
         Call MakeSampleWaypointComment()
 
+        'Restore the choices of the last run, where there was one.
+        Call LoadWindowState()
+
         'Store the state of all of the checkboxes and comboboxes.
         'This allows them to be loaded to their last state in the
         'next run of the program.
@@ -206,19 +209,44 @@ Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' Sets each control named in GpxToUsr.dat to the value that SaveWindowState wrote for it.
+    ''' Without the file, as on the first run, nothing changes.
+    ''' </summary>
     Private Sub LoadWindowState()
 
         Dim FileName As String
         Dim FileNumber As Byte
+        Dim Fields() As String
+        Dim ScreenItem As System.Windows.Forms.Control
 
         FileName = Application.StartupPath & "\GpxToUsr.dat"
+        If Not System.IO.File.Exists(FileName) Then Exit Sub
 
         FileNumber = CByte(FreeFile())
 
         FileOpen(FileNumber, FileName, OpenMode.Input)
 
+        Do Until EOF(FileNumber)
+            'Each line is "type, name, value".
+            Fields = Split(LineInput(FileNumber), ", ", 3)
+            If UBound(Fields) = 2 Then
+                For Each ScreenItem In Me.Controls.Find(Fields(1), True)
+                    If Fields(0) = "System.Windows.Forms.CheckBox" Then
+                        CType(ScreenItem, CheckBox).Checked = CBool(Fields(2))
+                    Else
+                        ScreenItem.Text = Fields(2)
+                    End If
+                Next
+            End If
+        Loop
+
         FileClose(FileNumber)
 
+    End Sub
+
+    Private Sub Form1_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        Call SaveWindowState()
     End Sub
 
 
@@ -898,8 +926,8 @@ Oops:
     Dim bSupportedCheck As Boolean
     ''' <summary>
     ''' The warning is shown at most once per run, because bSupportedCheck stays true afterwards. It
-    ''' is decided from cboTraditionalCacheSymbol's position, whichever box raised the event. "EARTH
-    ''' CACHE" is the 46th item, index 45, so the "-" at index 44 does not warn.
+    ''' is decided from the position chosen in the box that raised the event. "EARTH CACHE" is the
+    ''' 46th item, index 45, so the "-" at index 44 does not warn.
     ''' </summary>
     Private Sub CheckSupportedSymbol(ByVal MyComboBox As Object)
         'All symbols below "EARTH CACHE" will not be supported on all units.
@@ -907,9 +935,9 @@ Oops:
 
             Dim index As Integer
 
-            index = cboTraditionalCacheSymbol.FindString("EARTH CACHE")
+            index = MyComboBox.FindString("EARTH CACHE")
 
-            If (cboTraditionalCacheSymbol.SelectedIndex >= index) Then
+            If (MyComboBox.SelectedIndex >= index) Then
                 bSupportedCheck = True
                 MsgBox("Symbols below 'DOT' may not be supported on all GPS units.")
             End If
