@@ -9,10 +9,7 @@ Public Class Form1Tests
     Public Sub StartFillsTheSymbolListsSelectsTheDefaultsAndSavesTheChoices()
         Using Test As New TestWindow
             With Test.Window
-                Dim Boxes = { .cboTraditionalCacheSymbol, .cboMultiCacheSymbol, .cboVirtualCacheSymbol, .cboLetterboxHybridSymbol,
-                              .cboEventCacheSymbol, .cboUnknownCacheSymbol, .cboCitoEventSymbol, .cboWebcamCacheSymbol,
-                              .cboEarthcacheSymbol, .cboOtherCacheSymbol}
-                Assert.All(Boxes, Sub(Box) Assert.Equal(67, Box.Items.Count))
+                Assert.All(Test.SymbolBoxes, Sub(Box) Assert.Equal(67, Box.Items.Count))
                 Assert.Equal("STOP SIGN", .cboTraditionalCacheSymbol.Text)
                 Assert.Equal("MULTI-TREASURE", .cboMultiCacheSymbol.Text)
                 Assert.Equal("FLAG", .cboVirtualCacheSymbol.Text)
@@ -107,7 +104,7 @@ Public Class Form1Tests
                 Assert.True(.chkNameInComment.Checked)
                 Assert.Equal("QUESTION MARK", .cboUnknownCacheSymbol.Text)
                 Assert.True(.chkUseGeocachingSpecific.Checked)
-                Assert.False(.cboUnknownCacheSymbol.Enabled)
+                Assert.All(Second.SymbolBoxes, Sub(Box) Assert.False(Box.Enabled))
                 Assert.Equal("caches.gpx", .txtFileIn.Text)
                 Assert.Equal("caches.usr", .txtFileOut.Text)
                 Assert.Equal("Stand By Me by trailwalker 2.5/2.5 tra reg In a stump on east side of trail.", .txtSampleWaypointText.Text)

@@ -18,10 +18,7 @@ Public Class RuleTests
                 Folder = Test.Convert(Sample)
                 Dim Symbols = TestWindow.ReadWaypoints(Path.Combine(Folder, "caches.usr")).Select(Function(w) w.Item3)
                 Assert.Equal({10069, 10067, 10000}, Symbols)
-                Dim Boxes = { .cboTraditionalCacheSymbol, .cboMultiCacheSymbol, .cboVirtualCacheSymbol, .cboLetterboxHybridSymbol,
-                              .cboEventCacheSymbol, .cboUnknownCacheSymbol, .cboCitoEventSymbol, .cboWebcamCacheSymbol,
-                              .cboEarthcacheSymbol, .cboOtherCacheSymbol}
-                Assert.All(Boxes, Sub(Box) Assert.False(Box.Enabled))
+                Assert.All(Test.SymbolBoxes, Sub(Box) Assert.False(Box.Enabled))
             End With
         End Using
     End Sub

@@ -35,6 +35,17 @@ Friend Class TestWindow
         Next
     End Sub
 
+    ''' <summary>The ten symbol combo boxes, one a cache type.</summary>
+    Public ReadOnly Property SymbolBoxes As ComboBox()
+        Get
+            With Window
+                Return { .cboTraditionalCacheSymbol, .cboMultiCacheSymbol, .cboVirtualCacheSymbol, .cboLetterboxHybridSymbol,
+                         .cboEventCacheSymbol, .cboUnknownCacheSymbol, .cboCitoEventSymbol, .cboWebcamCacheSymbol,
+                         .cboEarthcacheSymbol, .cboOtherCacheSymbol}
+            End With
+        End Get
+    End Property
+
     ''' <summary>Converts the GPX text through the window and returns the folder it worked in.</summary>
     Public Function Convert(ByVal Gpx As String) As String
         Dim Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
