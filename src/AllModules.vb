@@ -15,7 +15,7 @@ Module MainModule
     End Sub
 
     Public Sub Main()
-        pMainInterface.Show()
+        Application.Run(pMainInterface)
     End Sub
 
 End Module

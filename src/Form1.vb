@@ -315,7 +315,7 @@ Public Class Form1
         MyComboBox.Items.Add("WEBCAM")         '10070
         MyComboBox.Items.Add("-")              '10000
         MyComboBox.Items.Add("SUN")            '10071
-        MyComboBox.Items.Add("NOTE")
+        MyComboBox.Items.Add("NOTE_2")         '10072
         MyComboBox.Items.Add("CAMERA")         '10073
         MyComboBox.Items.Add("STAR")           '10074
         MyComboBox.Items.Add("MUG")            '10075
@@ -428,6 +428,7 @@ Public Class Form1
 
                 CacheCode = ""
                 NameAttribute = ""
+                Description = ""
                 CacheName = ""
                 CacheOwner = ""
                 CacheDifficulty = ""
@@ -833,7 +834,7 @@ Oops:
         If SymbolName = "WEBCAM" Then Return 10070
         If SymbolName = "-" Then Return 10000
         If SymbolName = "SUN" Then Return 10071
-        If SymbolName = "NOTE" Then Return 10072
+        If SymbolName = "NOTE_2" Then Return 10072
         If SymbolName = "CAMERA" Then Return 10073
         If SymbolName = "STAR" Then Return 10074
         If SymbolName = "MUG" Then Return 10075

@@ -24,6 +24,17 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub ModuleMainKeepsTheWindowUntilItIsClosed()
+        File.Delete(TestWindow.SettingsFile)
+        Using Closer As New Timer With {.Interval = 50}
+            AddHandler Closer.Tick, Sub() Application.OpenForms(Application.OpenForms.Count - 1).Close()
+            Closer.Start()
+            MainModule.Main()
+        End Using
+        Assert.Empty(Application.OpenForms)
+    End Sub
+
+    <Fact>
     Public Sub ConvertWritesTheTextListAndTheWaypointFile()
         Using Test As New TestWindow
             Dim Folder = Test.Convert(Sample)
