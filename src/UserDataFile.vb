@@ -50,7 +50,7 @@ Public Class UserDataFile
 
     Public Sub Write(ByVal Filename As String)
 
-        Dim ansi As Byte
+        Dim FileNumber As Byte
         Dim Index As Long
         Dim j As Long
         Dim NumChars As Integer
@@ -58,16 +58,16 @@ Public Class UserDataFile
 
         ' Opening for Output truncates an existing file; Binary mode alone would leave stale
         ' trailing bytes from a longer old file.
-        ansi = FreeFile
-        FileOpen(ansi, Filename, OpenMode.Output)
-        FileClose(ansi)
+        FileNumber = FreeFile
+        FileOpen(FileNumber, Filename, OpenMode.Output)
+        FileClose(FileNumber)
 
-        ansi = FreeFile
-        FileOpen(ansi, Filename, OpenMode.Binary, OpenAccess.Write)
-        FilePut(ansi, MajorVersion)
-        FilePut(ansi, MinorVersion)
+        FileNumber = FreeFile
+        FileOpen(FileNumber, Filename, OpenMode.Binary, OpenAccess.Write)
+        FilePut(FileNumber, MajorVersion)
+        FilePut(FileNumber, MinorVersion)
 
-        FilePut(ansi, NumWaypoints)
+        FilePut(FileNumber, NumWaypoints)
 
         ' With no waypoints the file holds only the header, a zero count and the three counts
         ' below.
@@ -76,26 +76,26 @@ Public Class UserDataFile
             NumChars = Len(Waypoints(Index).Name)
             CommentLen = Len(Waypoints(Index).Comment)
 
-            FilePut(ansi, Waypoints(Index).ObjectID)
-            FilePut(ansi, Waypoints(Index).Y)
-            FilePut(ansi, Waypoints(Index).X)
-            FilePut(ansi, Waypoints(Index).Altitude)
-            FilePut(ansi, NumChars)
-            For j = 1 To Len(Waypoints(Index).Name) : FilePut(ansi, Mid(Waypoints(Index).Name, j, 1), , False) : Next
-            FilePut(ansi, CommentLen)
-            For j = 1 To Len(Waypoints(Index).Comment) : FilePut(ansi, Mid(Waypoints(Index).Comment, j, 1), , False) : Next
-            FilePut(ansi, Waypoints(Index).Time)
-            FilePut(ansi, Waypoints(Index).SymbolID)
-            FilePut(ansi, Waypoints(Index).Type)
+            FilePut(FileNumber, Waypoints(Index).ObjectID)
+            FilePut(FileNumber, Waypoints(Index).Y)
+            FilePut(FileNumber, Waypoints(Index).X)
+            FilePut(FileNumber, Waypoints(Index).Altitude)
+            FilePut(FileNumber, NumChars)
+            For j = 1 To Len(Waypoints(Index).Name) : FilePut(FileNumber, Mid(Waypoints(Index).Name, j, 1), , False) : Next
+            FilePut(FileNumber, CommentLen)
+            For j = 1 To Len(Waypoints(Index).Comment) : FilePut(FileNumber, Mid(Waypoints(Index).Comment, j, 1), , False) : Next
+            FilePut(FileNumber, Waypoints(Index).Time)
+            FilePut(FileNumber, Waypoints(Index).SymbolID)
+            FilePut(FileNumber, Waypoints(Index).Type)
 
         Next Index
 
         ' Routes, icons and trails are never added, so these are always written as zero.
-        FilePut(ansi, NumRoutes)
-        FilePut(ansi, NumIcons)
-        FilePut(ansi, NumTrails)
+        FilePut(FileNumber, NumRoutes)
+        FilePut(FileNumber, NumIcons)
+        FilePut(FileNumber, NumTrails)
 
-        FileClose(ansi)
+        FileClose(FileNumber)
 
     End Sub
 
