@@ -1045,31 +1045,31 @@ Oops:
 
     End Sub
 
-    Private Sub chkIncludeName_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNameInText.CheckedChanged
+    Private Sub chkNameInText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNameInText.CheckedChanged
         MakeSampleWaypointText()
     End Sub
 
-    Private Sub chkIncludeOwner_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOwnerInText.CheckedChanged
+    Private Sub chkOwnerInText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOwnerInText.CheckedChanged
         MakeSampleWaypointText()
     End Sub
 
-    Private Sub chkIncludeDifficultyTerrain_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDifficultyTerrainInText.CheckedChanged
+    Private Sub chkDifficultyTerrainInText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDifficultyTerrainInText.CheckedChanged
         MakeSampleWaypointText()
     End Sub
 
-    Private Sub chkIncludeType_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTypeInText.CheckedChanged
+    Private Sub chkTypeInText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTypeInText.CheckedChanged
         MakeSampleWaypointText()
     End Sub
 
-    Private Sub chkIncludeSize_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSizeInText.CheckedChanged
+    Private Sub chkSizeInText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSizeInText.CheckedChanged
         MakeSampleWaypointText()
     End Sub
 
-    Private Sub chkIncludeWaypointCode_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkWaypointCodeInText.CheckedChanged
+    Private Sub chkWaypointCodeInText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkWaypointCodeInText.CheckedChanged
         MakeSampleWaypointText()
     End Sub
 
-    Private Sub chkIncludeHints_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHintsInText.CheckedChanged
+    Private Sub chkHintsInText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHintsInText.CheckedChanged
         MakeSampleWaypointText()
     End Sub
 
