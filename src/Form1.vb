@@ -143,12 +143,12 @@ Public Class Form1
 
         FileName = Application.StartupPath & "\GpxToUsr.dat"
 
-        FileNumber = CByte(FreeFile())
+        FileNumber = FreeFile()
         FileOpen(FileNumber, FileName, OpenMode.Output) 'Create or overwrite existing file.
 
         For index1 = 0 To Me.Controls.Count - 1
-            ScreenName = (Me.Controls().Item(index1).Name)
-            ControlType = (Me.Controls().Item(index1)).GetType.FullName
+            ScreenName = Me.Controls().Item(index1).Name
+            ControlType = Me.Controls().Item(index1).GetType.FullName
             If (ControlType = "System.Windows.Forms.Label") Or (ControlType = "System.Windows.Forms.Button") Or (ControlType = "System.Windows.Forms.GroupBox") Then
                 bItemFound = False
             ElseIf ControlType = "System.Windows.Forms.CheckBox" Then
@@ -173,8 +173,8 @@ Public Class Form1
                 'Enumerate through controls in groupbox.
                 For index2 = 0 To Me.Controls().Item(index1).Controls.Count - 1
 
-                    ScreenName = (Me.Controls().Item(index1).Controls().Item(index2).Name)
-                    ControlType = (Me.Controls().Item(index1).Controls().Item(index2)).GetType.FullName
+                    ScreenName = Me.Controls().Item(index1).Controls().Item(index2).Name
+                    ControlType = Me.Controls().Item(index1).Controls().Item(index2).GetType.FullName
                     If (ControlType = "System.Windows.Forms.Label") Or (ControlType = "System.Windows.Forms.Button") Then
                         bItemFound = False
                     ElseIf ControlType = "System.Windows.Forms.CheckBox" Then
@@ -223,7 +223,7 @@ Public Class Form1
         FileName = Application.StartupPath & "\GpxToUsr.dat"
         If Not System.IO.File.Exists(FileName) Then Exit Sub
 
-        FileNumber = CByte(FreeFile())
+        FileNumber = FreeFile()
 
         FileOpen(FileNumber, FileName, OpenMode.Input)
 
@@ -378,7 +378,7 @@ Public Class Form1
 
         InWptSection = False
 
-        InputFile = CByte(FreeFile())
+        InputFile = FreeFile()
 
         ' ErrorLocation names the step in progress so the handler at Oops can tell a failed open
         ' from a later failure. It is cleared right after each open, so later errors fall to Case
@@ -395,7 +395,7 @@ Public Class Form1
         ' FreeFile only hands out a number that is not already open, so it has to be called again
         ' after the input file is open. Taking both numbers before the first FileOpen would return
         ' the same number twice.
-        OutputFile = CByte(FreeFile())
+        OutputFile = FreeFile()
         ErrorLocation = "Opening output file"
         FileOpen(OutputFile, ThisWaypoint, OpenMode.Output)
         ErrorLocation = ""
