@@ -35,7 +35,6 @@ Module CommonUtils
         Dim StartItem As Long
         Dim StartQuote As Long
         Dim i As Long
-        Dim temp As String
 
         ' Only the first match is read; ItemName must end right before the opening quote, such as
         ' "lat=", or an empty result follows the message.
@@ -44,8 +43,7 @@ Module CommonUtils
             Exit Function
         End If
         StartItem = InStr(WholeStr, ItemName) + Len(ItemName)
-        temp = Mid(WholeStr, StartItem, 1)
-        If temp = """" Then
+        If Mid(WholeStr, StartItem, 1) = """" Then
             StartQuote = StartItem
         Else
             MsgBox("Error reading GPX file--Quote character not found where expected.")

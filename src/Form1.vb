@@ -335,9 +335,7 @@ Public Class Form1
     Private Sub cmdConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdConvert.Click
         Dim NameAttribute As String = Nothing
         Dim UserComment As String
-        Dim UnitId As Integer
         Dim idWaypoint As Long
-        Dim LogEntries As String
         Dim CacheName As String
         Dim CacheOwner As String
         Dim CacheDifficulty As String
@@ -349,8 +347,6 @@ Public Class Form1
         Dim CacheType As String
         Dim CacheSymbol As Long
         Dim GpxWaypointType As String
-        Dim CacheLongitude As String
-        Dim CacheLatitude As String
 
         Dim CacheCode As String
         Dim CacheLongitudeNumber As Double
@@ -360,7 +356,6 @@ Public Class Form1
         Dim OutputFile As Byte
         Dim InWptSection As Boolean
         Dim ThisLine As String
-        Dim tempCode As String
         Dim tempx As Double
         Dim tempy As Double
         Dim Description As String
@@ -418,13 +413,11 @@ Public Class Form1
 
                 InWptSection = True
 
-                tempCode = GetQuotedItem(ThisLine, "lat=")
                 ' Val reads a period as the decimal point whatever the system culture, and yields
                 ' 0 when the text does not begin with a number.
-                CacheLatitudeNumber = Val(tempCode)
+                CacheLatitudeNumber = Val(GetQuotedItem(ThisLine, "lat="))
 
-                tempCode = GetQuotedItem(ThisLine, "lon=")
-                CacheLongitudeNumber = Val(tempCode)
+                CacheLongitudeNumber = Val(GetQuotedItem(ThisLine, "lon="))
 
                 CacheCode = ""
                 NameAttribute = ""
@@ -439,7 +432,6 @@ Public Class Form1
                 CacheSize = ""
                 CacheHints = ""
                 UserComment = ""
-                LogEntries = ""
 
             End If
 
@@ -538,16 +530,14 @@ Public Class Form1
                     tempx = Int(tempx + 0.5)
                     tempy = Int(tempy + 0.5)
 
-                    UnitId = 0
                     idWaypoint = idWaypoint + 1
 
                     '08/14/2005 bugfix - Waypoint symbols not output correctly.
                     Objects.AddWaypoint(tempx, tempy, ThisWaypoint, _
-                    UserComment, UnitId, CacheSymbol)
+                    UserComment, 0, CacheSymbol)
 
-                    tempCode = tempx & vbTab & tempy & vbTab _
-                               & ThisWaypoint & vbCrLf
-                    Print(OutputFile, tempCode)
+                    Print(OutputFile, tempx & vbTab & tempy & vbTab _
+                               & ThisWaypoint & vbCrLf)
 
                 End If
 
@@ -860,7 +850,7 @@ Oops:
 
     Private Sub cmdChooseFileIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChooseFileIn.Click
 
-        Dim myStream As String
+        Dim FileName As String
         Dim openFileDialog1 As New OpenFileDialog
 
         openFileDialog1.Filter = "gpx files (*.gpx)|*.gpx|All files (*.*)|*.*"
@@ -870,19 +860,18 @@ Oops:
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            myStream = openFileDialog1.FileName
-            txtFileIn.Text = myStream
+            FileName = openFileDialog1.FileName
+            txtFileIn.Text = FileName
             ' The waypoint path is the chosen file with its last three characters replaced. For
             ' example "C:\caches\a.gpx" becomes "C:\caches\a.usr". Cancelling the dialog leaves
             ' both paths as they were.
-            txtFileOut.Text = Mid(myStream, 1, Len(myStream) - 3) & "usr"
+            txtFileOut.Text = Mid(FileName, 1, Len(FileName) - 3) & "usr"
         End If
 
     End Sub
 
     Private Sub cmdChooseFileOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChooseFileOut.Click
 
-        Dim myStream As String
         Dim saveFileDialog1 As New SaveFileDialog
 
         saveFileDialog1.Filter = "Lowrance usr files (*.usr)|*.usr|All files (*.*)|*.*"
@@ -890,8 +879,7 @@ Oops:
         saveFileDialog1.RestoreDirectory = True
 
         If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            myStream = saveFileDialog1.FileName
-            txtFileOut.Text = myStream
+            txtFileOut.Text = saveFileDialog1.FileName
         End If
 
     End Sub
