@@ -93,8 +93,7 @@ Module CommonUtils
 
     Public Function LowranceMerToGeo(ByRef X As Double, ByRef Y As Double) As Boolean
         Y = (((2 * Math.Atan(Math.Exp(Y / LOWRANCE_SEMIMINOR))) - HALF_PI) / DEG_TO_RAD)
-        ' This divisor is LOWRANCE_SEMIMINOR * DEG_TO_RAD, so 110946.26 becomes 1 degree.
-        X = (X / 110946.25761655912107830305966342)
+        X = (X / (LOWRANCE_SEMIMINOR * DEG_TO_RAD))
     End Function
 
 End Module
