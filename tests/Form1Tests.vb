@@ -3,8 +3,6 @@
 ''' </summary>
 Public Class Form1Tests
 
-    Private Shared ReadOnly Sample As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sample.gpx"))
-
     <Fact>
     Public Sub StartFillsTheSymbolListsSelectsTheDefaultsAndSavesTheChoices()
         Using Test As New TestWindow
@@ -37,7 +35,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub ConvertWritesTheTextListAndTheWaypointFile()
         Using Test As New TestWindow
-            Dim Folder = Test.Convert(Sample)
+            Dim Folder = Test.Convert(TestWindow.Sample)
 
             Assert.Equal("X" & vbTab & "Y" & vbTab & "NAME" & vbCrLf &
                          "-13618653" & vbTab & "5681470" & vbTab & "Stand By Me by trailwalker 2.5/2.5 tra reg" & vbCrLf &

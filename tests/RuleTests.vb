@@ -4,18 +4,16 @@
 ''' </summary>
 Public Class RuleTests
 
-    Private Shared ReadOnly Sample As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sample.gpx"))
-
     <Fact>
     Public Sub SymbolsComeFromTheChosenBoxOrFromGeocachingDotCom()
         Using Test As New TestWindow
             With Test.Window
                 .cboTraditionalCacheSymbol.SelectedIndex = .cboTraditionalCacheSymbol.FindString("HOUSE")
-                Dim Folder = Test.Convert(Sample)
+                Dim Folder = Test.Convert(TestWindow.Sample)
                 Assert.Equal(10007, TestWindow.ReadWaypoints(Path.Combine(Folder, "caches.usr"))(0).Item3)
 
                 .chkUseGeocachingSpecific.Checked = True
-                Folder = Test.Convert(Sample)
+                Folder = Test.Convert(TestWindow.Sample)
                 Dim Symbols = TestWindow.ReadWaypoints(Path.Combine(Folder, "caches.usr")).Select(Function(w) w.Item3)
                 Assert.Equal({10069, 10067, 10000}, Symbols)
                 Assert.All(Test.SymbolBoxes, Sub(Box) Assert.False(Box.Enabled))
@@ -33,13 +31,13 @@ Public Class RuleTests
                 .chkNameInComment.Checked = True
                 .chkWaypointCodeInComment.Checked = False
                 .chkHintsInComment.Checked = False
-                Dim First = TestWindow.ReadWaypoints(Path.Combine(Test.Convert(Sample), "caches.usr"))(0)
+                Dim First = TestWindow.ReadWaypoints(Path.Combine(Test.Convert(TestWindow.Sample), "caches.usr"))(0)
                 Assert.Equal("by trailwalker reg", First.Item1)
                 Assert.Equal("Stand By Me", First.Item2)
 
                 .chkNameInText.Checked = True
                 Dim LongName = New String("x"c, 130)
-                First = TestWindow.ReadWaypoints(Path.Combine(Test.Convert(Sample.Replace(">Stand By Me<", ">" & LongName & "<")), "caches.usr"))(0)
+                First = TestWindow.ReadWaypoints(Path.Combine(Test.Convert(TestWindow.Sample.Replace(">Stand By Me<", ">" & LongName & "<")), "caches.usr"))(0)
                 Assert.Equal(Left(LongName & " by trailwalker reg", 127), First.Item1)
             End With
         End Using
@@ -48,7 +46,7 @@ Public Class RuleTests
     <Fact>
     Public Sub TypeAndSizeWordsAreShortened()
         Using Test As New TestWindow
-            Dim Gpx = Sample.Replace(">Traditional Cache<", ">Mega-Event Cache<").Replace(">Regular<", ">Not chosen<")
+            Dim Gpx = TestWindow.Sample.Replace(">Traditional Cache<", ">Mega-Event Cache<").Replace(">Regular<", ">Not chosen<")
             Dim Lines = File.ReadAllLines(Path.Combine(Test.Convert(Gpx), "caches.txt"))
             Assert.EndsWith(vbTab & "Stand By Me by trailwalker 2.5/2.5 ??? unk", Lines(1))
         End Using

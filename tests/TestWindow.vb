@@ -11,6 +11,7 @@ Friend Class TestWindow
     Implements IDisposable
 
     Public Shared ReadOnly SettingsFile As String = Path.Combine(Application.StartupPath, "GpxToUsr.dat")
+    Public Shared ReadOnly Sample As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sample.gpx"))
 
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Window As Form1
